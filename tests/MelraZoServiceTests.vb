@@ -93,8 +93,9 @@ Public Class MelraZoServiceTests
     End Sub
 
     <Fact>
-    Public Sub IsRegCodeValidIsTrueForARegisteredCode()
+    Public Sub IsRegCodeValidIsTrueOnlyForARegisteredCode()
         Assert.True(SignedIn().isRegCodeValid("80000039"))
+        Assert.False(SignedIn().isRegCodeValid("99999999"))
     End Sub
 
     <Fact>
@@ -120,9 +121,8 @@ Public Class MelraZoServiceTests
     End Sub
 
     <Fact>
-    Public Sub AnUnknownRegCodeIsAFaultAndNotValid()
+    Public Sub AnUnknownRegCodeIsAFault()
         Dim fault As SoapException = Assert.Throws(Of SoapException)(Sub() SignedIn().getBasicData("99999999"))
         Assert.Contains("99999999", fault.Message)
-        Assert.False(SignedIn().isRegCodeValid("99999999"))
     End Sub
 End Class
