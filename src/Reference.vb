@@ -98,13 +98,10 @@ Public Class MelraZoService
         ' step fails but execution still reaches the assignment. Credentials then becomes an
         ' empty cache and the caller sees no error.
         On Error Resume Next
-1:
         Dim credentialsCache As System.Net.CredentialCache = New System.Net.CredentialCache
-2:
         ' Only a Basic challenge for this exact URI is answered from the cache. mUserName and
         ' mPwd are Nothing if the properties were never set.
         credentialsCache.Add(New Uri(Me.Url), "Basic", New System.Net.NetworkCredential(mUserName, mPwd))
-3:
         ' Replaces any Credentials assigned earlier, so calling Init discards credentials set
         ' another way.
         Me.Credentials = credentialsCache
@@ -462,38 +459,30 @@ Public Class Array
     ''' </summary>
     Public ReadOnly Property xml() As String
         Get
-1:
             ' Assigning to the property name sets the value Get returns. The declaration names
             ' UTF-8, but the result is a .NET string, so whoever writes it out decides the
             ' actual encoding.
             xml = "<?xml version=""1.0"" encoding=""UTF-8""?>" & vbCrLf & "<companies>"
-            ' An error while walking the elements jumps to L0. The entries built so far are
-            ' kept, the closing tag is still added, and no error reaches the caller.
-            On Error GoTo L0
-2:
+            ' An error while walking the elements jumps to CloseCompanies. The entries built so
+            ' far are kept, the closing tag is still added, and no error reaches the caller.
+            On Error GoTo CloseCompanies
             ' With no elements the result is just the declaration and an empty companies
             ' element, never Nothing.
             If Not Any Is Nothing Then
-3:
                 Dim node As System.Xml.XmlElement
                 For Each node In Any
-4:
                     ' Each element's own tag is dropped; only its InnerXml is kept, inserted
                     ' as-is inside a company element. For two elements whose content is <a/>
                     ' and <b/>, the result is the declaration, CRLF, "<companies><company>",
                     ' CRLF, "<a/>", CRLF, "</company><company>", CRLF, "<b/>", CRLF,
                     ' "</company></companies>".
                     xml = xml & "<company>" & vbCrLf & node.InnerXml & vbCrLf & "</company>"
-5:
                 Next node
-6:
             End If
-L0:
-7:
+CloseCompanies:
             ' Reached both after the loop and after an error, so the closing tag is always
             ' present.
             xml = xml & "</companies>"
-8:
         End Get
     End Property
     
